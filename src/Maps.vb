@@ -263,10 +263,8 @@ Public Class Maps
                             txt_Logs.AppendText("Falied To Delete ( " & lsv_Active.Items.Item(i).Text & " )." & Chr(13) & ex.Message & vbNewLine & vbNewLine)
                         End Try
                     End If
-                    ' Here the bar moves only on checked rows, so it can stop short of Maximum.
-                    ' The inactive branch updates it on every row.
-                    prg_Active.Value = i
                 End If
+                prg_Active.Value = i
             Next
         Else
             For i = 0 To lsv_Inactive.Items.Count - 1
