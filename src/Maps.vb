@@ -103,6 +103,11 @@ Public Class Maps
         End If
     End Sub
 
+    Private Sub lsv_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lsv_Active.KeyDown, lsv_Inactive.KeyDown
+        ' Mono runs no shortcut keys of a context menu's items, so a list passes Ctrl+A on itself.
+        If e.KeyData = ct_SelectAll.ShortcutKeys Then ct_SelectAll.PerformClick()
+    End Sub
+
     Private Sub But_Activate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles But_Activate.Click
         txt_Logs.AppendText("Begin: Maps Moved" & vbNewLine)
         Dim i As Integer
@@ -160,7 +165,9 @@ Public Class Maps
     End Sub
 
     Private Sub ct_SelectAllText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ct_SelectAllText.Click
-        txt_Logs.SelectAll()
+        ' Mono's SelectAll selects nothing while the caret is on the log's last, empty line, where
+        ' every AppendText leaves it, so the whole text is selected by its range.
+        txt_Logs.Select(0, txt_Logs.TextLength)
     End Sub
 
     Private Sub ct_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ct_Save.Click
@@ -186,6 +193,8 @@ Public Class Maps
 #Region "ct_Actions"
     Private Sub ct_CopyMaps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ct_CopyMaps.Click
         txt_Logs.AppendText("Copy Maps Started!" & vbNewLine)
+        ' The folder dialog takes the focus, so the focused list is read before it opens.
+        Dim ActiveFocused As Boolean = lsv_Active.Focused
         Dim OutputFolder
         With New FolderBrowserDialog
             .Description = "Copy The Checked Map(s) To..."
@@ -199,7 +208,7 @@ Public Class Maps
         Dim i As Integer
         ' As with the select handlers, the active list is used only when it has focus. Otherwise
         ' the checked rows of the inactive list are copied.
-        If lsv_Active.Focused Then
+        If ActiveFocused Then
             For i = 0 To lsv_Active.Items.Count - 1
                 ' Maximum is the last index, so the final Value equals Maximum. For example, 5
                 ' rows give Maximum 4 and i runs from 0 to 4. An empty list never enters the loop,
@@ -240,14 +249,15 @@ Public Class Maps
 
     Private Sub ct_DeleteMaps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ct_DeleteMaps.Click
         ' The default button is No, so pressing Enter does not delete anything. Only an explicit
-        ' No exits here.
+        ' No exits here. The box takes the focus, so the focused list is read before it opens.
+        Dim ActiveFocused As Boolean = lsv_Active.Focused
         Dim DeleteConfirm As MsgBoxResult = MsgBox("Are You Sure You Want To Delete The Check File(s)?!", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Comfirm Delete")
         If DeleteConfirm = MsgBoxResult.No Then
             Exit Sub
         End If
         txt_Logs.AppendText("Deletion Of Maps Started!" & vbNewLine)
         Dim i As Integer
-        If lsv_Active.Focused Then
+        If ActiveFocused Then
             For i = 0 To lsv_Active.Items.Count - 1
                 prg_Active.Maximum = lsv_Active.Items.Count - 1
                 If lsv_Active.Items(i).Checked Then
