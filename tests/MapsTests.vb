@@ -12,6 +12,7 @@ Public Class MapsTests
     Private ReadOnly ActiveDir As String = Path.Combine(Install, "maps")
     Private ReadOnly SleepDir As String = Path.Combine(ActiveDir, "Sleep")
     Private ReadOnly Answerer As New Timer With {.Interval = 50}
+    Private ReadOnly Pending As New Queue(Of Action(Of Form))
     Private Form As Global.Maps.Maps
 
     Shared Sub New()
@@ -26,6 +27,11 @@ Public Class MapsTests
             size += 100
         Next
         Microsoft.Win32.Registry.SetValue(HaloKey, "EXE Path", Install)
+        AddHandler Answerer.Tick,
+            Sub()
+                Dim dialog = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                If dialog IsNot Nothing AndAlso Pending.Count > 0 Then Pending.Dequeue()(dialog)
+            End Sub
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -42,12 +48,7 @@ Public Class MapsTests
 
     ''' <summary>Answers the modal forms that open next, one answer each, in order.</summary>
     Private Sub Answer(ParamArray answers() As Action(Of Form))
-        Dim pending As New Queue(Of Action(Of Form))(answers)
-        AddHandler Answerer.Tick,
-            Sub()
-                Dim dialog = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-                If dialog IsNot Nothing AndAlso pending.Count > 0 Then pending.Dequeue()(dialog)
-            End Sub
+        Array.ForEach(answers, AddressOf Pending.Enqueue)
         Answerer.Start()
     End Sub
 
