@@ -16,6 +16,13 @@ Public Class Maps
     ''' folders. Copying changes neither folder, so copying does not call it.
     ''' </summary>
     Private Sub ListMaps(ByVal ListActive As String, ByVal ListInactive As String)
+        ' Without the "EXE Path" value both folders would sit at the drive's root, so nothing is
+        ' listed there and no Sleep folder is made.
+        If HaloCE_Dir = "" Then
+            MsgBox("Cannot Find Halo CE!", MsgBoxStyle.Critical, "Maps Error")
+            txt_Logs.AppendText("Cannot Find Halo CE!" & vbNewLine)
+            Exit Sub
+        End If
         lsv_Active.Items.Clear()
 
         Try

@@ -91,17 +91,15 @@ Public Class MapsTests
     End Sub
 
     <Fact>
-    Public Sub StartWithoutExePathCannotListFiles()
+    Public Sub StartWithoutExePathListsAndMakesNothing()
         Using key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Microsoft Games\Halo CE", True)
             key.DeleteValue("EXE Path")
         End Using
-        ' With no install folder the form works on \maps\, which it makes on the way: remove it again.
-        Dim made = Not Directory.Exists("\maps\")
         Answer(Press("OK"))
         Start()
-        If made Then Directory.Delete("\maps\", True)
-        Assert.Contains("Cannot List Files!", Log)
+        Assert.Contains("Cannot Find Halo CE!", Log)
         Assert.Empty(Form.lsv_Active.Items)
+        Assert.False(Directory.Exists("\maps\Sleep\"))
     End Sub
 
     <Fact>
