@@ -27,14 +27,12 @@ Public Class Maps
 
         Try
             Dim li As ListViewItem
-            Dim sze
             ' Each row keeps the full path as a fourth subitem, which no column shows. The move,
             ' copy and delete handlers rebuild paths from the folder field and the row text, not
             ' from this subitem.
             For Each foundFile As String In Directory.GetFiles(ListActive)
                 li = New ListViewItem(My.Computer.FileSystem.GetFileInfo(foundFile).Name)
-                sze = My.Computer.FileSystem.GetFileInfo(foundFile).Length
-                li.SubItems.Add(sze)
+                li.SubItems.Add(My.Computer.FileSystem.GetFileInfo(foundFile).Length)
                 li.SubItems.Add(My.Computer.FileSystem.GetFileInfo(foundFile).LastWriteTime)
                 li.SubItems.Add(foundFile)
                 lsv_Active.Items.Add(li)
@@ -58,11 +56,9 @@ Public Class Maps
             lsv_Inactive.Items.Clear()
             Try
                 Dim lc As ListViewItem
-                Dim sze
                 For Each foundFile As String In Directory.GetFiles(ListInactive)
                     lc = New ListViewItem(My.Computer.FileSystem.GetFileInfo(foundFile).Name)
-                    sze = My.Computer.FileSystem.GetFileInfo(foundFile).Length
-                    lc.SubItems.Add(sze)
+                    lc.SubItems.Add(My.Computer.FileSystem.GetFileInfo(foundFile).Length)
                     lc.SubItems.Add(My.Computer.FileSystem.GetFileInfo(foundFile).LastWriteTime)
                     lc.SubItems.Add(foundFile)
                     lsv_Inactive.Items.Add(lc)
