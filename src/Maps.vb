@@ -38,8 +38,8 @@ Public Class Maps
                 lsv_Active.Items.Add(li)
             Next
         Catch ex As Exception
-            MsgBox("Cannot List Files!" & Chr(13) & ex.Message)
-            txt_Logs.AppendText("Cannot List Files!" & Chr(13) & ex.Message & vbNewLine)
+            MsgBox("Cannot List Files!" & vbCr & ex.Message)
+            txt_Logs.AppendText("Cannot List Files!" & vbCr & ex.Message & vbNewLine)
         End Try
 
         ' Four files are left out of this count, the same number as the required maps that the
@@ -64,8 +64,8 @@ Public Class Maps
                     lsv_Inactive.Items.Add(lc)
                 Next
             Catch ex As Exception
-                MsgBox("Cannot List Files!" & Chr(13) & ex.Message)
-                txt_Logs.AppendText("Cannot List Files!" & Chr(13) & ex.Message & vbNewLine)
+                MsgBox("Cannot List Files!" & vbCr & ex.Message)
+                txt_Logs.AppendText("Cannot List Files!" & vbCr & ex.Message & vbNewLine)
                 txt_Logs.AppendText("==========================" & vbNewLine & vbNewLine)
             End Try
 
@@ -123,7 +123,7 @@ Public Class Maps
                     txt_Logs.AppendText((lsv_Inactive.Items.Item(i).Text) & " Moved And Is Now Active!" & vbNewLine)
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Maps Error")
-                    txt_Logs.AppendText("Error In Moving Map (" & lsv_Inactive.Items.Item(i).Text & ")" & Chr(13) & ex.Message)
+                    txt_Logs.AppendText("Error In Moving Map (" & lsv_Inactive.Items.Item(i).Text & ")" & vbCr & ex.Message)
                     txt_Logs.AppendText("==========================" & vbNewLine & vbNewLine)
                 End Try
             End If
@@ -149,7 +149,7 @@ Public Class Maps
                         txt_Logs.AppendText((lsv_Active.Items.Item(i).Text) & " Moved And Is Now Inactive!" & vbNewLine)
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Maps Error")
-                        txt_Logs.AppendText("Error In Moving Map (" & lsv_Active.Items.Item(i).Text & ")" & Chr(13) & ex.Message)
+                        txt_Logs.AppendText("Error In Moving Map (" & lsv_Active.Items.Item(i).Text & ")" & vbCr & ex.Message)
                     End Try
                 End If
             End If
@@ -225,7 +225,7 @@ Public Class Maps
                         System.IO.File.Copy(Active_Maps & lsv_Active.Items.Item(i).Text, OutputFolder & lsv_Active.Items.Item(i).Text, False)
                         txt_Logs.AppendText((lsv_Active.Items.Item(i).Text) & " Copied to: " & OutputFolder & lsv_Active.Items.Item(i).Text & vbNewLine & vbNewLine)
                     Catch ex As Exception
-                        txt_Logs.AppendText("Falied To Copy ( " & lsv_Active.Items.Item(i).Text & " )." & Chr(13) & ex.Message & vbNewLine & vbNewLine)
+                        txt_Logs.AppendText("Falied To Copy ( " & lsv_Active.Items.Item(i).Text & " )." & vbCr & ex.Message & vbNewLine & vbNewLine)
                     End Try
                 End If
                 prg_Active.Value = i
@@ -238,7 +238,7 @@ Public Class Maps
                         System.IO.File.Copy(Inactive_Maps & lsv_Inactive.Items.Item(i).Text, OutputFolder & lsv_Inactive.Items.Item(i).Text, False)
                         txt_Logs.AppendText((lsv_Inactive.Items.Item(i).Text) & " Copied to: " & OutputFolder & lsv_Inactive.Items.Item(i).Text & vbNewLine & vbNewLine)
                     Catch ex As Exception
-                        txt_Logs.AppendText("Falied To Copy ( " & lsv_Inactive.Items.Item(i).Text & " )." & Chr(13) & ex.Message & vbNewLine & vbNewLine)
+                        txt_Logs.AppendText("Falied To Copy ( " & lsv_Inactive.Items.Item(i).Text & " )." & vbCr & ex.Message & vbNewLine & vbNewLine)
                     End Try
                 End If
                 prg_Inactive.Value = i
@@ -273,7 +273,7 @@ Public Class Maps
                             File.Delete(Active_Maps & lsv_Active.Items.Item(i).Text)
                             txt_Logs.AppendText((lsv_Active.Items.Item(i).Text) & " Deleted!" & vbNewLine & vbNewLine)
                         Catch ex As Exception
-                            txt_Logs.AppendText("Falied To Delete ( " & lsv_Active.Items.Item(i).Text & " )." & Chr(13) & ex.Message & vbNewLine & vbNewLine)
+                            txt_Logs.AppendText("Falied To Delete ( " & lsv_Active.Items.Item(i).Text & " )." & vbCr & ex.Message & vbNewLine & vbNewLine)
                         End Try
                     End If
                 End If
@@ -287,7 +287,7 @@ Public Class Maps
                         File.Delete(Inactive_Maps & lsv_Inactive.Items.Item(i).Text)
                         txt_Logs.AppendText((lsv_Inactive.Items.Item(i).Text) & " Deleted!" & vbNewLine & vbNewLine)
                     Catch ex As Exception
-                        txt_Logs.AppendText("Falied To Delete ( " & lsv_Inactive.Items.Item(i).Text & " )." & Chr(13) & ex.Message & vbNewLine & vbNewLine)
+                        txt_Logs.AppendText("Falied To Delete ( " & lsv_Inactive.Items.Item(i).Text & " )." & vbCr & ex.Message & vbNewLine & vbNewLine)
                     End Try
                 End If
                 prg_Inactive.Value = i
